@@ -1,7 +1,7 @@
 ' Stand-in for the web sites that Form3's buttons ask for (www.google.com, www.microsoft.com and
 ' www.apple.com), which this machine can't reach. It is an HTTP proxy on 127.0.0.1, at the port
-' given on its command line: a GET for a site that has a page in pages/ is answered 200 with that
-' page, a GET for any other site 404. The program reaches it through http_proxy=http://127.0.0.1:PORT.
+' given on its command line: a request for a site that has a page in pages/ is answered 200 with that
+' page, one for any other site 404. The program reaches it through http_proxy=http://127.0.0.1:PORT.
 Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
@@ -34,7 +34,7 @@ Public Module SiteStandIn
                 Dim page As String = Path.Combine(pages, New Uri(requestLine(1)).Host & ".html")
                 Dim status As String = "404 Not Found"
                 Dim body As Byte() = {}
-                If requestLine(0) = "GET" AndAlso File.Exists(page) Then
+                If File.Exists(page) Then
                     status = "200 OK"
                     body = File.ReadAllBytes(page)
                 End If
