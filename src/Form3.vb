@@ -14,6 +14,7 @@ Public Class Form3
             If response.StatusCode = HttpStatusCode.OK Then
                 MsgBox("You are connected to the internet!")
             End If
+            response.Close()
 
         Catch ex As WebException
             MsgBox("You are not connected to the internet!")
@@ -33,6 +34,7 @@ Public Class Form3
             If response.StatusCode = HttpStatusCode.OK Then
                 MsgBox("You are connected to the internet!")
             End If
+            response.Close()
 
         Catch ex As WebException
             MsgBox("You are not connected to the internet!")
@@ -49,6 +51,7 @@ Public Class Form3
             If response.StatusCode = HttpStatusCode.OK Then
                 MsgBox("You are connected to the internet!")
             End If
+            response.Close()
 
         Catch ex As WebException
             MsgBox("You are not connected to the internet!")
